@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' What the tests share: the form shown as the program shows it, a folder of their own,
-' and a double click.
+' a double click, and an answer to the dialog that a click opens.
 Friend Module Aiuto
 
     Function MostraForm() As Global.MidiFIleXml.MidiFileXml
@@ -20,4 +20,20 @@ Friend Module Aiuto
     Sub DoppioClick(Controllo As Control)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Controllo, New Object() {EventArgs.Empty})
     End Sub
+
+    ' Starts a timer that, once a dialog other than the main form is open, hands it to Risposta.
+    Function Rispondi(Principale As Form, Risposta As Action(Of Form)) As Timer
+        Dim Orologio As New Timer With {.Interval = 100}
+        AddHandler Orologio.Tick, Sub()
+                                      For Each Aperto As Form In Application.OpenForms
+                                          If Aperto IsNot Principale Then
+                                              Orologio.Stop()
+                                              Risposta(Aperto)
+                                              Return
+                                          End If
+                                      Next
+                                  End Sub
+        Orologio.Start()
+        Return Orologio
+    End Function
 End Module
