@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' What the tests share: the form shown as the program shows it, a folder of their own,
-' a double click, and an answer to the dialog that a click opens.
+' What the tests share: the form shown as the program shows it, a folder of their own
+' and the form showing it, a double click, and an answer to the dialog that a click opens.
 Friend Module Aiuto
 
     Function MostraForm() As Global.MidiFIleXml.MidiFileXml
@@ -17,12 +17,23 @@ Friend Module Aiuto
         Return Cartella
     End Function
 
+    ' The form showing Cartella's files, as a double click on the folder does, with Nomi selected.
+    Function MostraCartella(Cartella As String, ParamArray Nomi() As String) As Global.MidiFIleXml.MidiFileXml
+        Dim Form = MostraForm()
+        Form.DirListBox1.Path = Cartella
+        DoppioClick(Form.DirListBox1)
+        For Each Nome As String In Nomi
+            Form.FileListBox1.SetSelected(Form.FileListBox1.Items.IndexOf(Nome), True)
+        Next
+        Return Form
+    End Function
+
     Sub DoppioClick(Controllo As Control)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Controllo, New Object() {EventArgs.Empty})
     End Sub
 
     ' Starts a timer that, once a dialog other than the main form is open, hands it to Risposta.
-    Function Rispondi(Principale As Form, Risposta As Action(Of Form)) As Timer
+    Sub Rispondi(Principale As Form, Risposta As Action(Of Form))
         Dim Orologio As New Timer With {.Interval = 100}
         AddHandler Orologio.Tick, Sub()
                                       For Each Aperto As Form In Application.OpenForms
@@ -34,6 +45,5 @@ Friend Module Aiuto
                                       Next
                                   End Sub
         Orologio.Start()
-        Return Orologio
-    End Function
+    End Sub
 End Module

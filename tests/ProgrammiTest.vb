@@ -22,12 +22,7 @@ Public Class ProgrammiTest
 
     ' The form showing the folder's files, a.xml and c.xml selected.
     Private Function MostraFile() As Global.MidiFIleXml.MidiFileXml
-        Dim Form = MostraForm()
-        Form.DirListBox1.Path = Cartella
-        DoppioClick(Form.DirListBox1)
-        Form.FileListBox1.SetSelected(Form.FileListBox1.Items.IndexOf("a.xml"), True)
-        Form.FileListBox1.SetSelected(Form.FileListBox1.Items.IndexOf("c.xml"), True)
-        Return Form
+        Return MostraCartella(Cartella, "a.xml", "c.xml")
     End Function
 
     ' Clicks, answers the InputBox that the click opens with Risposta, and gives what the box offered.
@@ -43,25 +38,26 @@ Public Class ProgrammiTest
         Return Offerto
     End Function
 
-    ' Waits until each of the stand-ins that Shell started has written what it is expected to.
-    Private Function Attendi(ParamArray Attesi() As String) As String
+    ' Waits until the stand-ins that Shell started have written each of Attesi, then checks
+    ' that they have, and that b.xml, not selected, was not opened.
+    Private Sub VerificaAperti(ParamArray Attesi() As String)
         Dim Testo As String = ""
         For Prova As Integer = 1 To 100
             If File.Exists(Rapporto) Then Testo = File.ReadAllText(Rapporto)
             If Attesi.All(Function(Atteso) Testo.Contains(Atteso)) Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Return Testo
-    End Function
+        For Each Atteso As String In Attesi
+            Assert.Contains(Atteso, Testo)
+        Next
+        Assert.DoesNotContain("b.xml", Testo)
+    End Sub
 
     <Fact>
     Sub DoppioClickApreIFileSceltiInNotepad()
         Using Form = MostraFile()
             DoppioClick(Form.FileListBox1)
-            Dim Testo As String = Attendi("<a/>", "<c/>")
-            Assert.Contains("Notepad: " & Path.Combine(Cartella, "a.xml"), Testo)
-            Assert.Contains("Notepad: " & Path.Combine(Cartella, "c.xml"), Testo)
-            Assert.DoesNotContain("b.xml", Testo)
+            VerificaAperti("Notepad: " & Path.Combine(Cartella, "a.xml"), "<a/>", "Notepad: " & Path.Combine(Cartella, "c.xml"), "<c/>")
         End Using
     End Sub
 
@@ -79,10 +75,7 @@ Public Class ProgrammiTest
         File.WriteAllText(Configurazione, "MuseScore.exe")
         Using Form = MostraFile()
             Form.Button2.PerformClick()
-            Dim Testo As String = Attendi("a.xml", "c.xml")
-            Assert.Contains("MuseScore: " & Path.Combine(Cartella, "a.xml"), Testo)
-            Assert.Contains("MuseScore: " & Path.Combine(Cartella, "c.xml"), Testo)
-            Assert.DoesNotContain("b.xml", Testo)
+            VerificaAperti("MuseScore: " & Path.Combine(Cartella, "a.xml"), "MuseScore: " & Path.Combine(Cartella, "c.xml"))
         End Using
     End Sub
 

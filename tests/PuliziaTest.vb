@@ -11,12 +11,7 @@ Public Class PuliziaTest
     ' answering the closing message; gives whether that message came.
     Private Shared Function Pulisci(Cartella As String, ParamArray Nomi() As String) As Boolean
         Dim Risposto As Boolean
-        Using Form = MostraForm()
-            Form.DirListBox1.Path = Cartella
-            DoppioClick(Form.DirListBox1)
-            For Each Nome As String In Nomi
-                Form.FileListBox1.SetSelected(Form.FileListBox1.Items.IndexOf(Nome), True)
-            Next
+        Using Form = MostraCartella(Cartella, Nomi)
             Rispondi(Form, Sub(Messaggio)
                                Risposto = True
                                Messaggio.AcceptButton.PerformClick()
