@@ -51,20 +51,21 @@ Public Class MidiFileXml
         For Conta = 0 To FileListBox1.Items.Count - 1
             ProgressBar2.Value = Conta + 1
             If FileListBox1.GetSelected(Conta) Then
-                ' Cleaned copies go to TMP under the current folder with the same name, replacing
+                ' Cleaned copies go to TMP under the listed files' folder with the same name, replacing
                 ' any earlier copy.
-                If Dir(DirListBox1.Path & "\" & "TMP", FileAttribute.Directory) = "" Then
-                    MkDir(DirListBox1.Path & "\" & "TMP")
+                If Dir(FileListBox1.Path & "\" & "TMP", FileAttribute.Directory) = "" Then
+                    MkDir(FileListBox1.Path & "\" & "TMP")
                 End If
-                Me.Text = "apertura " & DirListBox1.Path & "\" & FileListBox1.Items(Conta)
+                Me.Text = "apertura " & FileListBox1.Path & "\" & FileListBox1.Items(Conta)
                 ' File number 2 is also used by the configuration handlers, and each of them
                 ' closes it before returning.
-                FileOpen(2, DirListBox1.Path & "\" & FileListBox1.Items(Conta), OpenMode.Input)
-                FileOpen(1, DirListBox1.Path & "\TMP\" & FileListBox1.Items(Conta), OpenMode.Output)
+                FileOpen(2, FileListBox1.Path & "\" & FileListBox1.Items(Conta), OpenMode.Input)
+                Try
+                FileOpen(1, FileListBox1.Path & "\TMP\" & FileListBox1.Items(Conta), OpenMode.Output)
                 ProgressBar1.Value = 0
                 ' The bar's maximum is the file length, but the step below adds only line
                 ' characters, without line endings, so it stops short of the end.
-                ProgressBar1.Maximum = FileLen(DirListBox1.Path & "\" & FileListBox1.Items(Conta))
+                ProgressBar1.Maximum = FileLen(FileListBox1.Path & "\" & FileListBox1.Items(Conta))
                 Dim Conta2 As Long
                 Conta2 = 0
                 Dim TrovatoPausa As Boolean
@@ -125,8 +126,10 @@ Public Class MidiFileXml
 
 
                 Loop
+                Finally
                 FileClose(2)
                 FileClose(1)
+                End Try
             End If
         Next
         ProgressBar2.Value = ProgressBar2.Maximum
@@ -157,7 +160,7 @@ Public Class MidiFileXml
         Stringa = DirListBox1.Path & "\"
         For I = 0 To FileListBox1.Items.Count - 1
             If FileListBox1.GetSelected(I) Then
-                Shell("Notepad.exe " & Chr(34) & DirListBox1.Path & "\" & FileListBox1.Items(I) & Chr(34), vbMaximizedFocus)
+                Shell("Notepad.exe " & Chr(34) & FileListBox1.Path & "\" & FileListBox1.Items(I) & Chr(34), vbMaximizedFocus)
             End If
 
 
@@ -195,7 +198,7 @@ Public Class MidiFileXml
 
             For I = 0 To FileListBox1.Items.Count - 1
                 If FileListBox1.GetSelected(I) Then
-                    Shell(Stringa & " " & Chr(34) & DirListBox1.Path & "\" & FileListBox1.Items(I) & Chr(34), vbMaximizedFocus)
+                    Shell(Stringa & " " & Chr(34) & FileListBox1.Path & "\" & FileListBox1.Items(I) & Chr(34), vbMaximizedFocus)
                 End If
             Next
         Else
@@ -208,7 +211,7 @@ Public Class MidiFileXml
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox1.TextChanged
         ' Navigation happens only when the typed text names an existing directory, so partial
         ' typing is ignored.
-        If Dir(TextBox1.Text, FileAttribute.Directory) <> "" Then
+        If Directory.Exists(TextBox1.Text) Then
             DirListBox1.Path = TextBox1.Text
         End If
     End Sub

@@ -20,9 +20,10 @@ Public Class ProgrammiTest
         File.Delete(Configurazione)
     End Sub
 
-    ' The form showing the folder's files, a.xml and c.xml selected.
+    ' The form showing the folder's files, a.xml and c.xml selected, then another folder typed in.
     Private Function MostraFile() As Global.MidiFIleXml.MidiFileXml
-        Return MostraCartella(Cartella, "a.xml", "c.xml")
+        MostraFile = MostraCartella(Cartella, "a.xml", "c.xml")
+        MostraFile.TextBox1.Text = NuovaCartella()
     End Function
 
     ' Clicks, answers the InputBox that the click opens with Risposta, and gives what the box offered.

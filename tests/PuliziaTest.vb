@@ -56,4 +56,16 @@ Public Class PuliziaTest
         Pulisci(Cartella, "a.xml")
         Assert.Equal(5, File.ReadAllLines(Path.Combine(Cartella, "TMP", "a.xml")).Length)
     End Sub
+
+    <Fact>
+    Sub LaCopiaVaNellaCartellaDeiFileElencatiAncheDopoAverScrittoUnAltraCartella()
+        Dim Cartella As String = NuovaCartella()
+        File.WriteAllLines(Path.Combine(Cartella, "a.xml"), Brano)
+        Using Form = MostraCartella(Cartella, "a.xml")
+            Form.TextBox1.Text = NuovaCartella()
+            Rispondi(Form, Sub(Messaggio) Messaggio.AcceptButton.PerformClick())
+            Form.Button1.PerformClick()
+        End Using
+        Assert.Equal(5, File.ReadAllLines(Path.Combine(Cartella, "TMP", "a.xml")).Length)
+    End Sub
 End Class
