@@ -28,7 +28,7 @@ Public Class DirListBox
         Cartelle.AddRange(Sotto)
         Items.Clear()
         For I As Integer = 0 To Cartelle.Count - 1
-            Dim Nome As String = System.IO.Path.GetFileName(Cartelle(I).TrimEnd(System.IO.Path.DirectorySeparatorChar))
+            Dim Nome As String = System.IO.Path.GetFileName(Cartelle(I))
             If Nome = "" Then Nome = Cartelle(I)
             Items.Add(New String(" "c, 2 * Math.Min(I, Livello)) & Nome)
         Next

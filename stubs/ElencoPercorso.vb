@@ -5,13 +5,14 @@ Public MustInherit Class ElencoPercorso
 
     Protected mPath As String = Directory.GetCurrentDirectory()
 
-    ' Setting it lists again.
+    ' Setting it lists again; the path keeps no separator at its end, but for a root.
     Public Property Path As String
         Get
             Return mPath
         End Get
         Set(value As String)
             mPath = System.IO.Path.GetFullPath(value)
+            If mPath <> System.IO.Path.GetPathRoot(mPath) Then mPath = mPath.TrimEnd(System.IO.Path.DirectorySeparatorChar)
             Elenca()
         End Set
     End Property
