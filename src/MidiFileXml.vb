@@ -10,9 +10,7 @@ Public Class MidiFileXml
     Function NomeUtente() As String
         Try
 
-            NomeUtente = Environment.UserName()
-
-            Return NomeUtente
+            Return Environment.UserName()
         Catch ex As Exception
             Return "Errore NomeUtente"
         End Try
