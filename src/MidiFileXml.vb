@@ -35,14 +35,11 @@ Public Class MidiFileXml
     '----------------------------Cancellazione Lineare del MidiFile dai caratteri di pausa scritti senza attributo
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim myStringa As String
-        Dim myStringaOK As String
-        Dim Numero_Caratteri As Long
         Dim Conta As Long
         Dim Conta1 As Long
         Conta = 0
         Dim TrovatoNote As Boolean
         TrovatoNote = False
-        Numero_Caratteri = 0
         ProgressBar2.Value = 0
         ' Adding one keeps the Conta + 1 progress value within Maximum for every file.
         ProgressBar2.Maximum = FileListBox1.Items.Count + 1
@@ -155,7 +152,6 @@ Public Class MidiFileXml
 
     Private Sub FileListBox1_DoubleClick(sender As System.Object, e As System.EventArgs) Handles FileListBox1.DoubleClick
         Dim I As Long
-        Stringa = DirListBox1.Path & "\"
         For I = 0 To FileListBox1.Items.Count - 1
             If FileListBox1.GetSelected(I) Then
                 Shell("Notepad.exe " & Chr(34) & FileListBox1.Path & "\" & FileListBox1.Items(I) & Chr(34), vbMaximizedFocus)
