@@ -33,7 +33,7 @@ Partial Class MidiFileXml
         Me.TextBox3 = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.AutoPuliziaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ConfiguraDirectoryMuseScoreToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Button11 = New System.Windows.Forms.Button()
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
         Me.ProgressBar2 = New System.Windows.Forms.ProgressBar()
@@ -134,7 +134,7 @@ Partial Class MidiFileXml
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutoPuliziaToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConfiguraDirectoryMuseScoreToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(4, 2, 0, 2)
@@ -142,12 +142,12 @@ Partial Class MidiFileXml
         Me.MenuStrip1.TabIndex = 26
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'AutoPuliziaToolStripMenuItem
+        'ConfiguraDirectoryMuseScoreToolStripMenuItem
         '
-        Me.AutoPuliziaToolStripMenuItem.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AutoPuliziaToolStripMenuItem.Name = "AutoPuliziaToolStripMenuItem"
-        Me.AutoPuliziaToolStripMenuItem.Size = New System.Drawing.Size(194, 20)
-        Me.AutoPuliziaToolStripMenuItem.Text = "Configura Directory MuseScore"
+        Me.ConfiguraDirectoryMuseScoreToolStripMenuItem.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ConfiguraDirectoryMuseScoreToolStripMenuItem.Name = "ConfiguraDirectoryMuseScoreToolStripMenuItem"
+        Me.ConfiguraDirectoryMuseScoreToolStripMenuItem.Size = New System.Drawing.Size(194, 20)
+        Me.ConfiguraDirectoryMuseScoreToolStripMenuItem.Text = "Configura Directory MuseScore"
         '
         'Button11
         '
@@ -252,7 +252,7 @@ Partial Class MidiFileXml
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents AutoPuliziaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfiguraDirectoryMuseScoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents ProgressBar2 As System.Windows.Forms.ProgressBar

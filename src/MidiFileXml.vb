@@ -161,7 +161,7 @@ Public Class MidiFileXml
         Next
     End Sub
 
-    Private Sub AutoPuliziaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AutoPuliziaToolStripMenuItem.Click
+    Private Sub ConfiguraDirectoryMuseScoreToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ConfiguraDirectoryMuseScoreToolStripMenuItem.Click
         Dim appoggioConfigurazione As String = ""
         ' The first line of FileMuseScore.txt holds the executable path and is offered as the
         ' default answer.
@@ -198,7 +198,7 @@ Public Class MidiFileXml
         Else
             ' With no saved path, the user is asked to configure it, and nothing is opened on this
             ' click.
-            Call AutoPuliziaToolStripMenuItem_Click(sender, e)
+            Call ConfiguraDirectoryMuseScoreToolStripMenuItem_Click(sender, e)
         End If
     End Sub
 

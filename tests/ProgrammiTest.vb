@@ -65,8 +65,8 @@ Public Class ProgrammiTest
     <Fact>
     Sub IlMenuSalvaIlProgrammaELoOffreDiNuovo()
         Using Form = MostraForm()
-            Assert.Equal("", Chiedi(Form, AddressOf Form.AutoPuliziaToolStripMenuItem.PerformClick, "MuseScore.exe"))
-            Assert.Equal("MuseScore.exe", Chiedi(Form, AddressOf Form.AutoPuliziaToolStripMenuItem.PerformClick, "   "))
+            Assert.Equal("", Chiedi(Form, AddressOf Form.ConfiguraDirectoryMuseScoreToolStripMenuItem.PerformClick, "MuseScore.exe"))
+            Assert.Equal("MuseScore.exe", Chiedi(Form, AddressOf Form.ConfiguraDirectoryMuseScoreToolStripMenuItem.PerformClick, "   "))
             Assert.Equal("MuseScore.exe", File.ReadAllLines(Configurazione)(0))
         End Using
     End Sub
